@@ -19,6 +19,16 @@ Public Class MoveFormWithoutBorder
         BaseControlToMove = BaseControl
     End Sub
 
+    Private Sub Control_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles HookedControl.MouseDown
+        If Disable Then Return
+
+        ' Only a left-button press starts a drag, from the point where the pointer grabbed.
+        If e.Button = System.Windows.Forms.MouseButtons.Left Then
+            MoveHook = True
+            OffsetLocation = e.Location
+        End If
+    End Sub
+
     Private Sub Control_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles HookedControl.MouseMove
         If Disable Then Return
 

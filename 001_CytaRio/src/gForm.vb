@@ -17,6 +17,17 @@ Public Class gForm
     Private _gTitleForeColor As Color
     Private _IconImage As Image
     Private _gFormState As WinState
+    Public Sub New()
+        btn1 = New Button
+        btn2 = New Button
+        btn3 = New Button
+        btn4 = New Button
+        tbl = New TableLayoutPanel
+        Controls.Add(tbl)
+        _TitleFont = New Font("Tahoma", 9.0F)
+        FormBorderStyle = FormBorderStyle.None
+        Movable = New MoveFormWithoutBorder(Me, Me)
+    End Sub
     <Category("gAppearance")> _
     Public Property gBackColor() As Color
         Get
@@ -111,7 +122,7 @@ Public Class gForm
             MainControls()
         End Set
     End Property
-    Private Sub Draw()
+    Private Sub Draw() Handles Me.Resize, Me.VisibleChanged, Me.Paint
         Dim _BorderPen As New Pen(_gBorderColor)
         Dim _gBrush As New SolidBrush(_gBackColor)
         Dim _gTitleBrush As New SolidBrush(_gTitleBackColor)
@@ -311,7 +322,7 @@ Public Class gForm
     ''' Re-anchors the button table to the right edge by its current width: 90, 120 or 60, with
     ''' anything else treated as a single 30-pixel button.
     ''' </summary>
-    Private Sub ControlsLoc()
+    Private Sub ControlsLoc() Handles Me.SizeChanged
         If Me.tbl.Width = 90 Then
             tbl.Location = New Point(Me.Width - 97, 10)
         ElseIf Me.tbl.Width = 120 Then

@@ -51,6 +51,18 @@ Public Class gFormRTL
     Private l As Integer
     Private _Painted As Boolean
 
+    Public Sub New()
+        Me.btn1 = New Button
+        Me.btn2 = New Button
+        Me.btn3 = New Button
+        Me.btn4 = New Button
+        Me.tbl = New TableLayoutPanel
+        Me.Controls.Add(Me.tbl)
+        Me._TitleFont = New Font("Tahoma", 9.0F)
+        Me.FormBorderStyle = FormBorderStyle.None
+        Me.Movable = New MoveFormWithoutBorder(Me, Me)
+    End Sub
+
 #Region " Appearance "
 
     ''' <summary>
@@ -467,11 +479,11 @@ Public Class gFormRTL
 
         End Try
 
-        ' Relaxed delegate conversion lets these parameterless subs handle Click.
-        AddHandler btn1.Click, AddressOf MeClose
-        AddHandler btn2.Click, AddressOf MeMax
-        AddHandler btn3.Click, AddressOf MeMin
-        AddHandler btn4.Click, AddressOf OnHelpClick
+        ' Option Strict On refuses relaxed delegates, so lambdas call the parameterless subs.
+        AddHandler btn1.Click, Sub(s, e) MeClose()
+        AddHandler btn2.Click, Sub(s, e) MeMax()
+        AddHandler btn3.Click, Sub(s, e) MeMin()
+        AddHandler btn4.Click, Sub(s, e) OnHelpClick()
 
     End Sub
 

@@ -522,7 +522,7 @@ Partial Class Form2
         Me.Controls.Add(Me.btn07)
         Me.Controls.Add(Me.Panel1)
         Me.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
-        Me.gFormState = CytaRio.gForm.WinState.SysIcon
+        Me.gFormState = CytaRio.gForm.WinState.MinMaxClose
         Me.gIconBackColor = System.Drawing.Color.Gray
         Me.gTitleBackColor = System.Drawing.Color.FromArgb(CType(CType(54, Byte), Integer), CType(CType(135, Byte), Integer), CType(CType(188, Byte), Integer))
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)

@@ -177,7 +177,8 @@ Partial Class Form3
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.btn07)
         Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
-        Me.gFormState = CytaRio.gForm.WinState.WithIcon_AlwaysOnTop_NoMinMaxButton
+        Me.gFormState = CytaRio.gForm.WinState.Close
+        Me.TopMost = True
         Me.gIconBackColor = System.Drawing.Color.Gray
         Me.gTitleBackColor = System.Drawing.Color.FromArgb(CType(CType(54, Byte), Integer), CType(CType(135, Byte), Integer), CType(CType(188, Byte), Integer))
         Me.IconImage = Global.GallaVel.My.Resources.Resources.SplitMerge1
