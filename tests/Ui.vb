@@ -26,6 +26,18 @@ Module Ui
     End Function
 
     ''' <summary>
+    ''' Lets the window manager answer, for up to two seconds, until the condition holds.
+    ''' </summary>
+    Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
+        For i As Integer = 1 To 40
+            Application.DoEvents()
+            If condition() Then Return True
+            Threading.Thread.Sleep(50)
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
     ''' Runs the action and closes each message box it opens; returns the boxes' texts.
     ''' </summary>
     Function Answering(ByVal action As Action) As List(Of String)
