@@ -38,16 +38,21 @@ Module Ui
     End Function
 
     ''' <summary>
-    ''' Runs the action and closes each message box it opens; returns the boxes' texts.
+    ''' Runs the action and closes each message box it opens; returns the boxes' texts. Every other
+    ''' open form is handed to visit while the action runs, to answer a dialog or a window.
     ''' </summary>
-    Function Answering(ByVal action As Action) As List(Of String)
+    Function Answering(ByVal action As Action, Optional ByVal visit As Action(Of Form) = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
             Sub()
-                For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                    seen.Add(Field(Of String)(box, "msgbox_text"))
-                    box.Close()
+                For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If open.GetType().Name = "MessageBoxForm" Then
+                        seen.Add(Field(Of String)(open, "msgbox_text"))
+                        open.Close()
+                    ElseIf visit IsNot Nothing Then
+                        visit(open)
+                    End If
                 Next
             End Sub
         timer.Start()
@@ -57,6 +62,23 @@ Module Ui
             timer.Stop()
         End Try
         Return seen
+    End Function
+
+    ''' <summary>
+    ''' Answers an open file or folder dialog with the path, as a user picking it would.
+    ''' </summary>
+    Function Choose(ByVal path As String) As Action(Of Form)
+        Return Sub(open)
+                   If open.GetType().Name <> "DialogForm" Then Return
+                   Dim dialog As CommonDialog = Field(Of CommonDialog)(open, "owner")
+                   If TypeOf dialog Is FolderBrowserDialog Then
+                       CType(dialog, FolderBrowserDialog).SelectedPath = path
+                       Field(Of Button)(dialog, "okButton").PerformClick()
+                   Else
+                       Field(Of ComboBox)(dialog, "fileNameComboBox").Text = path
+                       Field(Of Button)(dialog, "openSaveButton").PerformClick()
+                   End If
+               End Sub
     End Function
 
 End Module
