@@ -36,9 +36,11 @@ Partial Class Form1
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.btn07)
         Me.Font = New System.Drawing.Font("Tahoma", 9.0!)
+        Me.gBackColor = System.Drawing.Color.WhiteSmoke
         Me.gFormState = CytaRio.gForm.WinState.Close
         Me.gIconBackColor = System.Drawing.Color.Gray
         Me.gTitleBackColor = System.Drawing.Color.FromArgb(CType(CType(54, Byte), Integer), CType(CType(135, Byte), Integer), CType(CType(188, Byte), Integer))
+        Me.gTitleForeColor = System.Drawing.Color.White
         Me.IconImage = Global.GallaVel.My.Resources.Resources.SplitMerge1
         Me.Name = "Form1"
         Me.ShowInTaskbar = False
