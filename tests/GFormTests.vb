@@ -49,6 +49,8 @@ Public Class GFormTests
     <Fact>
     Public Sub MaximiseFillsTheWorkingAreaAndRestoresTheLastNormalSize()
         Dim form As CytaRio.gForm = Shown(WinState.MinMaxClose)
+        ' A second setting, as by the designer and then by code, must not make one click toggle twice.
+        form.gFormState = WinState.MinMaxClose
         Caption(form, "btn2").PerformClick()
         Assert.Equal(Screen.PrimaryScreen.WorkingArea.Size, form.Size)
         Assert.Equal(New Size(400, 300), form.BaseSize)
@@ -60,10 +62,11 @@ Public Class GFormTests
     <Fact>
     Public Sub MinimiseAndHelpButtons()
         Dim form As CytaRio.gForm = Shown(WinState.HelpMinMaxClose)
-        Dim helpSender As Object = Nothing
-        AddHandler form.HelpClick, Sub(sender, e) helpSender = sender
+        form.gFormState = WinState.HelpMinMaxClose
+        Dim helpSenders As New List(Of Object)
+        AddHandler form.HelpClick, Sub(sender, e) helpSenders.Add(sender)
         Caption(form, "btn4").PerformClick()
-        Assert.Same(Caption(form, "btn4"), helpSender)
+        Assert.Equal({Caption(form, "btn4")}, helpSenders)
         Caption(form, "btn3").PerformClick()
         Assert.True(WaitFor(Function() form.WindowState = FormWindowState.Minimized))
         form.Close()
@@ -113,6 +116,9 @@ Public Class GFormTests
         Raise(form, "OnMouseDown", Mouse(10, 5))
         Raise(form, "OnMouseMove", Mouse(14, 8))
         Assert.Equal(New Point(104, 103), form.Location)
+        form.gFormState = CytaRio.gFormRTL.WinState.HelpMinMaxClose
+        Caption(form, "btn2").PerformClick()
+        Assert.Equal(Screen.PrimaryScreen.WorkingArea.Size, form.Size)
         form.Close()
     End Sub
 

@@ -17,6 +17,7 @@ Public Class gForm
     Private _gTitleForeColor As Color
     Private _IconImage As Image
     Private _gFormState As WinState
+    Private FontBtn As New Font("Tahoma", 6.75F)
     Public Sub New()
         btn1 = New Button
         btn2 = New Button
@@ -159,6 +160,12 @@ Public Class gForm
         If Not IconImage Is Nothing Then
             g.DrawImage(IconImage, IconRect)
         End If
+        g.Dispose()
+        _BorderPen.Dispose()
+        _gBrush.Dispose()
+        _gTitleBrush.Dispose()
+        _gIconBrush.Dispose()
+        _gTitleTextBrush.Dispose()
         ' The padding keeps docked and anchored children clear of the title bar (bottom edge at
         ' 49) and the status strip (top at Height - 45).
         Me.Padding = New Padding(12, 60, 12, 50)
@@ -277,8 +284,7 @@ Public Class gForm
         btn2.Text = "□"
         btn3.Text = "-"
         btn4.Text = "?"
-        ' One font instance is shared by all four buttons.
-        Dim FontBtn As New Font("Tahoma", 6.75F)
+        ' One font instance, made once for the form, is shared by all four buttons.
         btn1.Font = FontBtn
         btn2.Font = FontBtn
         btn3.Font = FontBtn
@@ -291,15 +297,20 @@ Public Class gForm
             btn4.Margin = New Padding(1)
         Catch ex As Exception
         End Try
+        ' Each layout change runs this again, so the handlers of the previous one are removed first.
+        RemoveHandler btn1.Click, AddressOf MeClose
+        RemoveHandler btn2.Click, AddressOf MeMax
+        RemoveHandler btn3.Click, AddressOf MeMin
+        RemoveHandler btn4.Click, AddressOf OnHelpClick
         AddHandler btn1.Click, AddressOf MeClose
         AddHandler btn2.Click, AddressOf MeMax
         AddHandler btn3.Click, AddressOf MeMin
         AddHandler btn4.Click, AddressOf OnHelpClick
     End Sub
-    Private Sub MeClose()
+    Private Sub MeClose(ByVal sender As Object, ByVal e As EventArgs)
         Me.Close()
     End Sub
-    Private Sub MeMax()
+    Private Sub MeMax(ByVal sender As Object, ByVal e As EventArgs)
         ' MaxState toggles between a restored size (_BaseSize) and the full working area of the
         ' primary screen. The move hook is off while maximised, so the window cannot be dragged
         ' out of that area.
@@ -315,7 +326,7 @@ Public Class gForm
             Me.CenterToScreen()
         End If
     End Sub
-    Private Sub MeMin()
+    Private Sub MeMin(ByVal sender As Object, ByVal e As EventArgs)
         Me.WindowState = FormWindowState.Minimized
     End Sub
     ''' <summary>
@@ -337,7 +348,7 @@ Public Class gForm
         If Not MaxState Then BaseSize = Me.Size
     End Sub
     Public Event HelpClick(ByVal sender As Object, ByVal e As EventArgs)
-    Private Sub OnHelpClick()
+    Private Sub OnHelpClick(ByVal sender As Object, ByVal e As EventArgs)
         ' The sender is the help button, not the form, so handlers that need the form must keep
         ' their own reference.
         RaiseEvent HelpClick(btn4, New EventArgs)

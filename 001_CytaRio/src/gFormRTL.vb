@@ -50,6 +50,7 @@ Public Class gFormRTL
     Private painted As Boolean
     Private l As Integer
     Private _Painted As Boolean
+    Private FontForButtons As New Font("Tahoma", 6.75F)
 
     Public Sub New()
         Me.btn1 = New Button
@@ -313,6 +314,12 @@ Public Class gFormRTL
         If Not Me.IconImage Is Nothing Then
             g.DrawImage(Me.IconImage, IconRect2)
         End If
+        g.Dispose()
+        UpperButtonsPen.Dispose()
+        brush.Dispose()
+        TitleBrush.Dispose()
+        IconBrush.Dispose()
+        TextBrush.Dispose()
 
         ' Set padding
 
@@ -461,7 +468,6 @@ Public Class gFormRTL
         Me.btn3.Text = "-"
         Me.btn4.Text = "?"
 
-        Dim FontForButtons As New Font("Tahoma", 6.75F)
         Me.btn1.Font = FontForButtons
         Me.btn2.Font = FontForButtons
         Me.btn3.Font = FontForButtons
@@ -479,25 +485,29 @@ Public Class gFormRTL
 
         End Try
 
-        ' Option Strict On refuses relaxed delegates, so lambdas call the parameterless subs.
-        AddHandler btn1.Click, Sub(s, e) MeClose()
-        AddHandler btn2.Click, Sub(s, e) MeMax()
-        AddHandler btn3.Click, Sub(s, e) MeMin()
-        AddHandler btn4.Click, Sub(s, e) OnHelpClick()
+        ' Each change of state runs this again, so the handlers of the previous one are removed first.
+        RemoveHandler btn1.Click, AddressOf MeClose
+        RemoveHandler btn2.Click, AddressOf MeMax
+        RemoveHandler btn3.Click, AddressOf MeMin
+        RemoveHandler btn4.Click, AddressOf OnHelpClick
+        AddHandler btn1.Click, AddressOf MeClose
+        AddHandler btn2.Click, AddressOf MeMax
+        AddHandler btn3.Click, AddressOf MeMin
+        AddHandler btn4.Click, AddressOf OnHelpClick
 
     End Sub
 
     ''' <summary>
     ''' Zavření okna.
     ''' </summary>
-    Private Sub MeClose()
+    Private Sub MeClose(ByVal sender As Object, ByVal e As EventArgs)
         Close()
     End Sub
 
     ''' <summary>
     ''' Maximalizace okna.
     ''' </summary>
-    Private Sub MeMax()
+    Private Sub MeMax(ByVal sender As Object, ByVal e As EventArgs)
         ' MaxState flips before the size changes. This stops ControlsLoc, which runs on
         ' SizeChanged, from storing the maximized size as BaseSize. Restoring returns to the last
         ' normal size and turns dragging back on.
@@ -521,7 +531,7 @@ Public Class gFormRTL
     ''' <summary>
     ''' Minimalizace okna.
     ''' </summary>
-    Private Sub MeMin()
+    Private Sub MeMin(ByVal sender As Object, ByVal e As EventArgs)
         Me.WindowState = FormWindowState.Minimized
     End Sub
 
@@ -544,7 +554,7 @@ Public Class gFormRTL
     ''' <summary>
     ''' Vyvolá event indikující kliknutím na btn4.
     ''' </summary>
-    Private Sub OnHelpClick()
+    Private Sub OnHelpClick(ByVal sender As Object, ByVal e As EventArgs)
         ' Sender is btn4 with a new EventArgs, not the original Click arguments.
         RaiseEvent HelpClick(Me.btn4, New EventArgs)
     End Sub
