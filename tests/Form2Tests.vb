@@ -77,7 +77,10 @@ Public Class Form2Tests
         Assert.Equal("Num.:", form.Label5.Text)
         Assert.False(form.cb01.Enabled)
         form.txt04.Text = "3"
-        Assert.Equal("Split Size Will Be: 3 KB And 261 B", form.txt05.Text)
+        Assert.Equal("Split Size Will Be: 3 KB And 262 B", form.txt05.Text)
+        Click(form.btn01, Choose(work))
+        Assert.Equal({"File Split process completed"}, Click(form.btn02))
+        Assert.Equal(3, Directory.GetFiles(work, "data.bin.0*").Length)
     End Sub
 
     <Fact>
@@ -105,6 +108,9 @@ Public Class Form2Tests
         form.chk00.Checked = True
         Assert.Equal({"File Split process completed"}, Click(form.btn02))
         Assert.Equal(form.prg000.Maximum, form.prg000.Value)
+        ' The Cancel buttons are hidden; shown, Cancel after the job has ended does nothing.
+        form.btn04.Visible = True
+        form.btn04.PerformClick()
         Assert.False(File.Exists(source))
         Assert.Equal({"data.bin.001", "data.bin.002", "data.bin.003", "data.bin.004"}, Directory.GetFiles(output).Select(AddressOf Path.GetFileName).OrderBy(Function(n) n))
         Assert.Equal(original, {1, 2, 3, 4}.SelectMany(Function(i) File.ReadAllBytes(Path.Combine(output, "data.bin.00" & i))).ToArray())
@@ -153,6 +159,8 @@ Public Class Form2Tests
         IO.File.WriteAllText(file, "123456789")
         Click(checksum.btn00, Choose(file))
         Assert.Equal(file, checksum.TextBox1.Text)
+        ' Both checksums have let go of the file.
+        IO.File.AppendAllText(file, "0")
         checksum.btn01.PerformClick()
         Assert.Equal("25F9E794323B453885F5181F1B624D0B", Clipboard.GetText())
         checksum.btn02.PerformClick()

@@ -125,9 +125,9 @@ Public Class Form2
             txt05.Text = "Will Be Splited Into " & (Math.Floor(fSize / Num) + fa) & " Files"
         Else
             Dim fSize As Long = FileIO.FileSystem.GetFileInfo(txt00.Text).Length
-            ' In count mode each part gets floor(size / count) bytes. A 10,000-byte file in 3
-            ' parts gives 3,333 bytes per part.
-            Dim FLoop As Long = Math.Floor(fSize / Num)
+            ' In count mode each part gets ceiling(size / count) bytes, so the last part is the
+            ' short one. A 10,000-byte file in 3 parts gives 3,334 bytes per part.
+            Dim FLoop As Long = Math.Ceiling(fSize / Num)
 
             Dim ke As Long = 1024
             Dim mo As Long = 1024 * 1024
@@ -148,9 +148,9 @@ Public Class Form2
                 ' (451,424 Mod 1024).
                 txt05.Text = "Split Size Will Be: " & Math.Floor(FLoop / mo) & " MB And " & Math.Floor((FLoop Mod mo) / 1024) & " KB And " & Math.Floor(FLoop Mod mo Mod ke) & " B"
             ElseIf (FLoop / gi >= 1) And (FLoop < Ta) Then
-                txt05.Text = "Split Size Will Be: " & Math.Floor(FLoop / gi) & " GB And " & Math.Floor((FLoop Mod gi) / mo) & " MB And " & Math.Floor((FLoop Mod gi) Mod (mo / 1024)) & " KB And " & CStr(FLoop Mod gi Mod mo Mod ke) & " B"
+                txt05.Text = "Split Size Will Be: " & Math.Floor(FLoop / gi) & " GB And " & Math.Floor((FLoop Mod gi) / mo) & " MB And " & Math.Floor((FLoop Mod gi Mod mo) / ke) & " KB And " & CStr(FLoop Mod gi Mod mo Mod ke) & " B"
             ElseIf (FLoop / Ta >= 1) Then
-                txt05.Text = "Split Size Will Be: " & Math.Floor(FLoop / Ta) & " TB And " & Math.Floor((FLoop Mod Ta) / gi) & " GB And " & Math.Floor((FLoop Mod Ta Mod (gi / mo))) & " MB And " & Math.Floor((FLoop Mod Ta Mod gi Mod mo) / ke) & " KB And " & CStr(FLoop Mod Ta Mod gi Mod mo Mod ke) & " B"
+                txt05.Text = "Split Size Will Be: " & Math.Floor(FLoop / Ta) & " TB And " & Math.Floor((FLoop Mod Ta) / gi) & " GB And " & Math.Floor((FLoop Mod Ta Mod gi) / mo) & " MB And " & Math.Floor((FLoop Mod Ta Mod gi Mod mo) / ke) & " KB And " & CStr(FLoop Mod Ta Mod gi Mod mo Mod ke) & " B"
             End If
         End If
     End Sub
@@ -216,7 +216,7 @@ Public Class Form2
     ''' </summary>
     Private Sub btn04_Click(sender As Object, e As EventArgs) Handles btn05.Click, btn04.Click
         If Processing Then
-            If backgroundThread.IsAlive Then
+            If backgroundThread IsNot Nothing AndAlso backgroundThread.IsAlive Then
                 backgroundThread.Abort()
             End If
             Processing = False
@@ -240,9 +240,9 @@ Public Class Form2
                 btn09_Click(btn09, New EventArgs)
             End If
             If chk02.Checked = True Then
-                ' Opens the path of the selected part with its four-character suffix removed, e.g.
-                ' "movie.mkv.001" opens "movie.mkv".
-                Dim getFullFileName As String = txt00.Text.Remove(txt00.Text.Length - 4, 4)
+                ' Opens the joined file in the output folder: the selected part's name with its
+                ' four-character suffix removed, e.g. "movie.mkv.001" opens "movie.mkv".
+                Dim getFullFileName As String = Path.Combine(txt01.Text, Path.GetFileName(txt00.Text.Remove(txt00.Text.Length - 4, 4)))
                 Process.Start(getFullFileName)
             End If
         Else
@@ -297,7 +297,7 @@ Public Class Form2
     ''' </summary>
     Private Function FileSize(ByVal mSize As Long) As String
         Select Case mSize
-            Case 0 To 7 : Return CStr(mSize) & " bit"
+            Case 0 To 7 : Return CStr(mSize) & " Byte"
             Case 8 To 1023 : Return CStr(mSize) & " Byte"
             Case 1024 To 1048575 : Return CStr(Math.Round((mSize / 1024), 2)) & " KB"
             Case 1048576 To 1073741823 : Return CStr(Math.Round((mSize / 1048576), 2)) & " MB"
@@ -423,8 +423,8 @@ Public Class Form2
     Private Sub txt04_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt04.KeyPress
         Me.Invalidate()
         Dim c As String = CStr(e.KeyChar)
-        ' Only digit keys reach the box, so decimals and signs cannot be typed.
-        If Regex.IsMatch(c, "^[0-9]") Then
+        ' Only digit keys and Backspace reach the box, so decimals and signs cannot be typed.
+        If Regex.IsMatch(c, "^[0-9]") Or e.KeyChar = ControlChars.Back Then
 
         Else
             e.Handled = True

@@ -14,6 +14,7 @@ Public Class Form3
             System.IO.FileShare.Read, 8192)
         md5Obj.ComputeHash(DiskStream)
         DiskStream.Close()
+        stream.Close()
 
         'Returns MD5 hash to the 'hash' object that is a Byte Array
         Dim hash() As Byte = md5Obj.Hash()
@@ -29,11 +30,12 @@ Public Class Form3
         SyncLock Label1
             TextBox2.Text = Str
         End SyncLock
+        Return Str
     End Function
 
     Public Function CRC32(ByVal sFileName As String) As String
         Try
-            Dim oStream As New System.IO.FileStream(sFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.Read, 8192)
+            Using oStream As New System.IO.FileStream(sFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.Read, 8192)
             ' All bits set. The Not at the end completes the standard CRC-32 inversion.
             Dim lCrc32 As Integer = -1
             Dim abyBuffer(4096) As Byte
@@ -74,7 +76,9 @@ Public Class Form3
                 intCount = oStream.Read(abyBuffer, 0, intBufferSize)
             Loop
             ' Hex drops leading zeros, so a CRC below &H10000000 shows fewer than eight digits.
-            TextBox3.Text = Hex(Not (lCrc32))
+            CRC32 = Hex(Not (lCrc32))
+            TextBox3.Text = CRC32
+            End Using
         Catch ex As Exception
             ' Any open or read failure ends here and leaves TextBox3 as it was.
             CRC32 = ""
