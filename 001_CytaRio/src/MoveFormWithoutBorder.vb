@@ -34,13 +34,10 @@ Public Class MoveFormWithoutBorder
 
         If MoveHook = True Then
             ' Lets move the control
-            Dim MoveX As Integer = e.X
-            Dim MoveY As Integer = e.Y
-
             ' Find out how far is mouse pointer from current control corner
-            Dim OffSetX As Integer = e.Location.X - OffsetLocation.X
             ' The offset is the pointer's distance from the grab point, in the hooked control's
             ' coordinates. If grabbed at (10, 5) and now at (14, 8), the base moves by (4, 3).
+            Dim OffSetX As Integer = e.Location.X - OffsetLocation.X
             Dim OffSetY As Integer = e.Location.Y - OffsetLocation.Y
 
             ' Then just offset original control location - and base is moved too

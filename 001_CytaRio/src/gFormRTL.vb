@@ -218,8 +218,8 @@ Public Class gFormRTL
         ' ends by setting Padding to 12, 60, 12, 50. The top value clears the title panel and the
         ' icon box, whose bottom is at 58. The bottom value clears the bottom panel, which starts
         ' at Height - 45.
-        Dim UpperButtonsPen As New Pen(Me._gBorderColor)
-        Dim UpperButtonsRect As Rectangle
+        Dim BorderPen As New Pen(Me._gBorderColor)
+        Dim BodyRect As Rectangle
         Dim brush As SolidBrush
         Dim IconRect As Rectangle
         Dim IconRect2 As Rectangle
@@ -232,7 +232,7 @@ Public Class gFormRTL
             Me.Width, Me.Height)
 
         ' Body
-        UpperButtonsRect = New Rectangle(10, 6, _
+        BodyRect = New Rectangle(10, 6, _
            Me.Width - 20, Me.Height - 8)
 
         ' Filled one pixel inside the border at (10, 6) so the outline stays visible. The panels
@@ -279,18 +279,18 @@ Public Class gFormRTL
         ' Draw form
 
         g.FillRectangle(System.Drawing.Brushes.LightPink, FormRect)
-        g.DrawRectangle(UpperButtonsPen, UpperButtonsRect)
+        g.DrawRectangle(BorderPen, BodyRect)
         g.FillRectangle(brush, BodyRect2)
 
-        g.DrawRectangle(UpperButtonsPen, UpperTitlePanelRect)
+        g.DrawRectangle(BorderPen, UpperTitlePanelRect)
 
         g.FillRectangle(TitleBrush, UpperTitlePanelRectShadow)
 
-        g.DrawRectangle(UpperButtonsPen, BottomTitlePanelRect)
+        g.DrawRectangle(BorderPen, BottomTitlePanelRect)
 
         g.FillRectangle(TitleBrush, BottomTitlePanelRectShadow)
 
-        g.DrawRectangle(UpperButtonsPen, IconRect)
+        g.DrawRectangle(BorderPen, IconRect)
         g.FillRectangle(IconBrush, IconRect2)
 
         ' Draw title
@@ -315,7 +315,7 @@ Public Class gFormRTL
             g.DrawImage(Me.IconImage, IconRect2)
         End If
         g.Dispose()
-        UpperButtonsPen.Dispose()
+        BorderPen.Dispose()
         brush.Dispose()
         TitleBrush.Dispose()
         IconBrush.Dispose()
@@ -351,21 +351,21 @@ Public Class gFormRTL
 
         ' Every column is a fixed 30 pixels, so the panel is 30 times the button count wide and 20
         ' high. That gives 120 for four buttons, 90 for three, 60 for two and 30 for one.
-        Dim columnPercent50Style1 As _
+        Dim columnStyle1 As _
             New ColumnStyle(SizeType.Absolute, 30)
-        Dim columnPercent50Style2 As _
+        Dim columnStyle2 As _
             New ColumnStyle(SizeType.Absolute, 30)
-        Dim columnPercent50Style3 As _
+        Dim columnStyle3 As _
             New ColumnStyle(SizeType.Absolute, 30)
-        Dim columnPercent50Style4 As _
+        Dim columnStyle4 As _
             New ColumnStyle(SizeType.Absolute, 30)
 
         ' Choose state
         If Me._gFormState = WinState.HelpMinMaxClose Then
-            Me.tbl.ColumnStyles.Add(columnPercent50Style1)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style2)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style3)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style4)
+            Me.tbl.ColumnStyles.Add(columnStyle1)
+            Me.tbl.ColumnStyles.Add(columnStyle2)
+            Me.tbl.ColumnStyles.Add(columnStyle3)
+            Me.tbl.ColumnStyles.Add(columnStyle4)
 
             Me.tbl.ColumnStyles(0).Width = 30
             Me.tbl.ColumnStyles(1).Width = 30
@@ -379,9 +379,9 @@ Public Class gFormRTL
             Me.tbl.Size = New Size(120, 20)
         ElseIf Me._gFormState = WinState.MinMaxClose Then
             Me.tbl.Size = New Size(90, 20)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style1)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style2)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style3)
+            Me.tbl.ColumnStyles.Add(columnStyle1)
+            Me.tbl.ColumnStyles.Add(columnStyle2)
+            Me.tbl.ColumnStyles.Add(columnStyle3)
 
             Me.tbl.ColumnStyles(0).Width = 30
             Me.tbl.ColumnStyles(1).Width = 30
@@ -392,9 +392,9 @@ Public Class gFormRTL
             Me.tbl.Controls.Add(Me.btn3, 0, 0)
         ElseIf Me._gFormState = WinState.HelpMinClose Then
             Me.tbl.Size = New Size(90, 20)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style1)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style2)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style3)
+            Me.tbl.ColumnStyles.Add(columnStyle1)
+            Me.tbl.ColumnStyles.Add(columnStyle2)
+            Me.tbl.ColumnStyles.Add(columnStyle3)
 
             Me.tbl.ColumnStyles(0).Width = 30
             Me.tbl.ColumnStyles(1).Width = 30
@@ -405,9 +405,9 @@ Public Class gFormRTL
             Me.tbl.Controls.Add(Me.btn4, 0, 0)
         ElseIf Me._gFormState = WinState.HelpMaxClose Then
             Me.tbl.Size = New Size(90, 20)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style1)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style2)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style3)
+            Me.tbl.ColumnStyles.Add(columnStyle1)
+            Me.tbl.ColumnStyles.Add(columnStyle2)
+            Me.tbl.ColumnStyles.Add(columnStyle3)
 
             Me.tbl.ColumnStyles(0).Width = 30
             Me.tbl.ColumnStyles(1).Width = 30
@@ -418,8 +418,8 @@ Public Class gFormRTL
             Me.tbl.Controls.Add(Me.btn4, 0, 0)
         ElseIf Me._gFormState = WinState.HelpClose Then
             Me.tbl.Size = New Size(60, 20)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style1)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style2)
+            Me.tbl.ColumnStyles.Add(columnStyle1)
+            Me.tbl.ColumnStyles.Add(columnStyle2)
 
             Me.tbl.ColumnStyles(0).Width = 30
             Me.tbl.ColumnStyles(1).Width = 30
@@ -428,8 +428,8 @@ Public Class gFormRTL
             Me.tbl.Controls.Add(Me.btn4, 0, 0)
         ElseIf Me._gFormState = WinState.MinClose Then
             Me.tbl.Size = New Size(60, 20)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style1)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style2)
+            Me.tbl.ColumnStyles.Add(columnStyle1)
+            Me.tbl.ColumnStyles.Add(columnStyle2)
 
             Me.tbl.ColumnStyles(0).Width = 30
             Me.tbl.ColumnStyles(1).Width = 30
@@ -438,8 +438,8 @@ Public Class gFormRTL
             Me.tbl.Controls.Add(Me.btn3, 0, 0)
         ElseIf Me._gFormState = WinState.MaxClose Then
             Me.tbl.Size = New Size(60, 20)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style1)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style2)
+            Me.tbl.ColumnStyles.Add(columnStyle1)
+            Me.tbl.ColumnStyles.Add(columnStyle2)
 
             Me.tbl.ColumnStyles(0).Width = 30
             Me.tbl.ColumnStyles(1).Width = 30
@@ -448,14 +448,14 @@ Public Class gFormRTL
             Me.tbl.Controls.Add(Me.btn2, 0, 0)
         ElseIf Me._gFormState = WinState.Help Then
             Me.tbl.Size = New Size(30, 20)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style1)
+            Me.tbl.ColumnStyles.Add(columnStyle1)
 
             Me.tbl.ColumnStyles(0).Width = 30
 
             Me.tbl.Controls.Add(Me.btn4, 0, 0)
         ElseIf Me._gFormState = WinState.Close Then
             Me.tbl.Size = New Size(30, 20)
-            Me.tbl.ColumnStyles.Add(columnPercent50Style1)
+            Me.tbl.ColumnStyles.Add(columnStyle1)
 
             Me.tbl.ColumnStyles(0).Width = 30
 
