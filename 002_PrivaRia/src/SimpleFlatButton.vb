@@ -1,7 +1,7 @@
 Public Class SimpleFlatButton
     Inherits Button
 
-    Dim _LastColor As Color
+    Dim _NormalColor As Color
     Dim _OnColor As Color
 
     Property OnColor() As Color
@@ -15,10 +15,10 @@ Public Class SimpleFlatButton
 
     Property NormalColor() As Color
         Get
-            Return _LastColor
+            Return _NormalColor
         End Get
         Set(ByVal value As Color)
-            _LastColor = value
+            _NormalColor = value
         End Set
     End Property
 
@@ -27,7 +27,7 @@ Public Class SimpleFlatButton
 
         ' Captured once here, so a BackColor set later is replaced on the next mouse leave unless
         ' NormalColor is set too.
-        _LastColor = Me.BackColor
+        _NormalColor = Me.BackColor
         _OnColor = Color.White
 
         InitializeComponent()
@@ -42,6 +42,6 @@ Public Class SimpleFlatButton
     End Sub
 
     Private Sub OnLve() Handles MyBase.MouseLeave
-        Me.BackColor = _LastColor
+        Me.BackColor = _NormalColor
     End Sub
 End Class
