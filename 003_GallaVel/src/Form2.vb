@@ -3,7 +3,7 @@ Imports System.Threading
 Imports System.Text.RegularExpressions
 
 Public Class Form2
-    Private GetADD As String
+    Private CommandLinePath As String
     Private mFile As New clmByte
     ''' <summary>
     ''' SplitLength is bytes per part; SplitLoop is the number of parts.
@@ -27,16 +27,16 @@ Public Class Form2
         Dim args() As String = Environment.GetCommandLineArgs()
         If args.Length > 1 Then
             For i As Integer = 1 To args.Length - 1
-                GetADD = GetADD & " " & args(i)
+                CommandLinePath = CommandLinePath & " " & args(i)
             Next
-            GetADD = GetADD.Trim
+            CommandLinePath = CommandLinePath.Trim
             ' End stops the whole application here, before any file info is read.
-            If FileInUse(GetADD) Then
+            If FileInUse(CommandLinePath) Then
                 MsgBox("Selected file is in use.", MsgBoxStyle.Critical, "Error")
                 End
             End If
-            txt00.Text = GetADD
-            txt03.Text = FileSize((FileIO.FileSystem.GetFileInfo(txt00.Text).Length))
+            txt00.Text = CommandLinePath
+            txt03.Text = FileSize(FileIO.FileSystem.GetFileInfo(txt00.Text).Length)
             ' A ".001" or ".000" suffix marks a part of a split set. That enables only the Merge
             ' group; any other file enables only the Split group.
             If txt00.Text.EndsWith(".001") Or txt00.Text.EndsWith(".000") Then
@@ -47,8 +47,8 @@ Public Class Form2
                 ' pattern becomes "movie.mkv.*", and every file in that folder matching it is
                 ' counted.
                 FileName = FileName.Remove(FileName.Length - 4, 4)
-                Dim level_one As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = FileIO.FileSystem.GetFiles(Dir, FileIO.SearchOption.SearchTopLevelOnly, New String() {FileName & ".*"})
-                txt06.Text = level_one.Count & " File/Files were found."
+                Dim PartFiles As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = FileIO.FileSystem.GetFiles(Dir, FileIO.SearchOption.SearchTopLevelOnly, New String() {FileName & ".*"})
+                txt06.Text = PartFiles.Count & " File/Files were found."
                 gb02.Enabled = True
                 gb01.Enabled = False
             Else
@@ -115,42 +115,42 @@ Public Class Form2
             Dim fSize As Long = FileIO.FileSystem.GetFileInfo(txt00.Text).Length
             ' Ceiling division: a remainder adds one short last part. A 10,000,000-byte file with
             ' 1 MB (1,048,576) parts gives 9.54, so floor 9 plus 1 makes 10 parts.
-            Dim fa As Double = fSize / Num - Math.Floor(fSize / Num)
-            If fa > 0 Then
-                fa = 1
+            Dim ShortPart As Double = fSize / Num - Math.Floor(fSize / Num)
+            If ShortPart > 0 Then
+                ShortPart = 1
             Else
-                fa = 0
+                ShortPart = 0
             End If
-            SplitLoop = Math.Floor(fSize / Num) + fa
-            txt05.Text = "Will Be Splited Into " & (Math.Floor(fSize / Num) + fa) & " Files"
+            SplitLoop = Math.Floor(fSize / Num) + ShortPart
+            txt05.Text = "Will Be Splited Into " & (Math.Floor(fSize / Num) + ShortPart) & " Files"
         Else
             Dim fSize As Long = FileIO.FileSystem.GetFileInfo(txt00.Text).Length
             ' In count mode each part gets ceiling(size / count) bytes, so the last part is the
             ' short one. A 10,000-byte file in 3 parts gives 3,334 bytes per part.
-            Dim FLoop As Long = Math.Ceiling(fSize / Num)
+            Dim PartLength As Long = Math.Ceiling(fSize / Num)
 
-            Dim ke As Long = 1024
-            Dim mo As Long = 1024 * 1024
-            Dim gi As Long = 1024 * 1024 * 1024
-            Dim Ta As Long = 1024L * 1024 * 1024 * 1024
-            SplitLength = FLoop
+            Dim KB As Long = 1024
+            Dim MB As Long = 1024 * 1024
+            Dim GB As Long = 1024 * 1024 * 1024
+            Dim TB As Long = 1024L * 1024 * 1024 * 1024
+            SplitLength = PartLength
             SplitLoop = txt04.Text
-            If SplitLength >= gi Then
+            If SplitLength >= GB Then
                 MsgBox("In this version splited file must be less than a gigabyte.", MsgBoxStyle.OkOnly, "SplitLength Error")
                 txt04.Text = ""
             End If
             ' This branch covers 1,024 to 1,048,575 bytes. A part under 1,024 bytes matches no
             ' branch, so txt05 keeps its previous text.
-            If (FLoop / ke >= 1) And (FLoop / ke < ke) Then
-                txt05.Text = "Split Size Will Be: " & Math.Floor(FLoop / ke) & " KB And " & CStr(FLoop Mod ke) & " B"
-            ElseIf (FLoop / mo >= 1) And (FLoop < gi) Then
+            If (PartLength / KB >= 1) And (PartLength / KB < KB) Then
+                txt05.Text = "Split Size Will Be: " & Math.Floor(PartLength / KB) & " KB And " & CStr(PartLength Mod KB) & " B"
+            ElseIf (PartLength / MB >= 1) And (PartLength < GB) Then
                 ' Example: 1,500,000 bytes shows 1 MB, 440 KB (451,424 / 1024 floored) and 864 B
                 ' (451,424 Mod 1024).
-                txt05.Text = "Split Size Will Be: " & Math.Floor(FLoop / mo) & " MB And " & Math.Floor((FLoop Mod mo) / 1024) & " KB And " & Math.Floor(FLoop Mod mo Mod ke) & " B"
-            ElseIf (FLoop / gi >= 1) And (FLoop < Ta) Then
-                txt05.Text = "Split Size Will Be: " & Math.Floor(FLoop / gi) & " GB And " & Math.Floor((FLoop Mod gi) / mo) & " MB And " & Math.Floor((FLoop Mod gi Mod mo) / ke) & " KB And " & CStr(FLoop Mod gi Mod mo Mod ke) & " B"
-            ElseIf (FLoop / Ta >= 1) Then
-                txt05.Text = "Split Size Will Be: " & Math.Floor(FLoop / Ta) & " TB And " & Math.Floor((FLoop Mod Ta) / gi) & " GB And " & Math.Floor((FLoop Mod Ta Mod gi) / mo) & " MB And " & Math.Floor((FLoop Mod Ta Mod gi Mod mo) / ke) & " KB And " & CStr(FLoop Mod Ta Mod gi Mod mo Mod ke) & " B"
+                txt05.Text = "Split Size Will Be: " & Math.Floor(PartLength / MB) & " MB And " & Math.Floor((PartLength Mod MB) / KB) & " KB And " & Math.Floor(PartLength Mod MB Mod KB) & " B"
+            ElseIf (PartLength / GB >= 1) And (PartLength < TB) Then
+                txt05.Text = "Split Size Will Be: " & Math.Floor(PartLength / GB) & " GB And " & Math.Floor((PartLength Mod GB) / MB) & " MB And " & Math.Floor((PartLength Mod GB Mod MB) / KB) & " KB And " & CStr(PartLength Mod GB Mod MB Mod KB) & " B"
+            ElseIf (PartLength / TB >= 1) Then
+                txt05.Text = "Split Size Will Be: " & Math.Floor(PartLength / TB) & " TB And " & Math.Floor((PartLength Mod TB) / GB) & " GB And " & Math.Floor((PartLength Mod TB Mod GB) / MB) & " MB And " & Math.Floor((PartLength Mod TB Mod GB Mod MB) / KB) & " KB And " & CStr(PartLength Mod TB Mod GB Mod MB Mod KB) & " B"
             End If
         End If
     End Sub
@@ -165,14 +165,14 @@ Public Class Form2
                     Exit Sub
                 End If
                 txt00.Text = .FileName
-                txt03.Text = FileSize((FileIO.FileSystem.GetFileInfo(txt00.Text).Length))
+                txt03.Text = FileSize(FileIO.FileSystem.GetFileInfo(txt00.Text).Length)
                 If txt00.Text.EndsWith(".001") Or txt00.Text.EndsWith(".000") Then
                     txt02.Text = "Splited File"
                     Dim FileName As String = FileIO.FileSystem.GetName(txt00.Text)
                     Dim Dir As String = FileIO.FileSystem.GetFileInfo(txt00.Text).DirectoryName
                     FileName = FileName.Remove(FileName.Length - 4, 4)
-                    Dim level_one As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = FileIO.FileSystem.GetFiles(Dir, FileIO.SearchOption.SearchTopLevelOnly, New String() {FileName & ".*"})
-                    txt06.Text = level_one.Count & " File/Files were found."
+                    Dim PartFiles As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = FileIO.FileSystem.GetFiles(Dir, FileIO.SearchOption.SearchTopLevelOnly, New String() {FileName & ".*"})
+                    txt06.Text = PartFiles.Count & " File/Files were found."
                     gb02.Enabled = True
                     gb01.Enabled = False
                 Else
@@ -297,8 +297,7 @@ Public Class Form2
     ''' </summary>
     Private Function FileSize(ByVal mSize As Long) As String
         Select Case mSize
-            Case 0 To 7 : Return CStr(mSize) & " Byte"
-            Case 8 To 1023 : Return CStr(mSize) & " Byte"
+            Case 0 To 1023 : Return CStr(mSize) & " Byte"
             Case 1024 To 1048575 : Return CStr(Math.Round((mSize / 1024), 2)) & " KB"
             Case 1048576 To 1073741823 : Return CStr(Math.Round((mSize / 1048576), 2)) & " MB"
             Case Else : Return CStr(Math.Round((mSize / 1073741824), 2)) & " GB"
@@ -330,7 +329,7 @@ Public Class Form2
 
         If Not IsNumeric(txt04.Text) Then
             msg &= "Chunk Size must be a valid number" & NEWLINE
-        ElseIf Val(SplitLength) >= FileSize Then
+        ElseIf SplitLength >= FileSize Then
             msg &= "Chunk Size is greater than the file size" & NEWLINE
         End If
 

@@ -6,15 +6,12 @@ Public Class Form3
 
     Public Function GetMD5(filePath As String)
         Dim md5Obj As New MD5CryptoServiceProvider
-        Dim stream As New System.IO.FileStream(filePath, System.IO.FileMode.Open, _
-       System.IO.FileAccess.Read, System.IO.FileShare.Read, 8192)
         Dim DiskStream As System.IO.FileStream = New System.IO.FileStream(filePath, _
             System.IO.FileMode.Open, _
             System.IO.FileAccess.Read, _
             System.IO.FileShare.Read, 8192)
         md5Obj.ComputeHash(DiskStream)
         DiskStream.Close()
-        stream.Close()
 
         'Returns MD5 hash to the 'hash' object that is a Byte Array
         Dim hash() As Byte = md5Obj.Hash()
@@ -128,7 +125,7 @@ Public Class Form3
 
     Private Sub btn01_Click(sender As System.Object, e As System.EventArgs) Handles btn01.Click
         If TextBox2.Text.Trim <> "" Then
-            Clipboard.SetText(TextBox2.Text.ToString)
+            Clipboard.SetText(TextBox2.Text)
         Else
             MsgBox("There is no text to copy.", MsgBoxStyle.OkOnly, "Copy Text Error")
         End If
@@ -136,7 +133,7 @@ Public Class Form3
 
     Private Sub btn02_Click(sender As System.Object, e As System.EventArgs) Handles btn02.Click
         If TextBox3.Text.Trim <> "" Then
-            Clipboard.SetText(TextBox3.Text.ToString)
+            Clipboard.SetText(TextBox3.Text)
         Else
             MsgBox("There is no text to copy.", MsgBoxStyle.OkOnly, "Copy Text Error")
         End If
